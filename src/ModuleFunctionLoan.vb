@@ -1360,7 +1360,7 @@ Module ModuleFunctionLoan
     ''' counts.
     ''' </summary>
     Public Function AgeInMonths(ByVal birthDate As Date, current_date As Date) As Long
-        Dim result As Long = DateDiff(DateInterval.Month, birthDate, current_date, 1, 1)
+        Dim result As Long = DateDiff(DateInterval.Month, birthDate, current_date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
         Return result
     End Function
 
