@@ -71,7 +71,7 @@ Module Module1
     Public Function RestoreBlankDatabase() As Boolean
         Try
             myConn.ChangeDatabase("citrussldb")
-            Dim script As New MySqlScript(myConn, System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "citrussldb_blank.sql")))
+            Dim script As New MySqlScript(myConn, System.IO.File.ReadAllText(System.IO.Path.Combine(My.Application.Info.DirectoryPath, "citrussldb_blank.sql")))
             script.Execute()
             Return True
         Catch ex As Exception

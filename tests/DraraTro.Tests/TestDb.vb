@@ -89,6 +89,22 @@ Module TestDb
         Return texts
     End Function
 
+    ''' <summary>
+    ''' Starts a timer that waits for a shown form of type T, then runs act on it once; a form that is
+    ''' shown with ShowDialog is handled this way.
+    ''' </summary>
+    Public Function OnNextForm(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If f Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   act(f)
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
+
     ''' <summary>Lets the forms that are shown handle their pending messages.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
