@@ -106,6 +106,7 @@ Partial Module ModuleCommands
                                                                             "mon12=@mon12 " & _
                                                                             "WHERE iddiv_det=@iddiv_det", myConn)
 
+        tempAdapter.UpdateCommand.Parameters.Add("@iddiv_det", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "iddiv_det")
         tempAdapter.UpdateCommand.Parameters.Add("@iddividend", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "iddividend")
         tempAdapter.UpdateCommand.Parameters.Add("@idgl4", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idgl4")
         tempAdapter.UpdateCommand.Parameters.Add("@idclient", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idclient")
@@ -377,7 +378,7 @@ Partial Module ModuleCommands
         'create the select command
         tempAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand("SELECT idtran, idcollector " & _
                                                                             "FROM tran_collector WHERE idtran=@idtran ", myConn)
-        tempAdapter.SelectCommand.Parameters.Add("@idproject", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idtran")
+        tempAdapter.SelectCommand.Parameters.Add("@idtran", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idtran")
 
         ' Both idtran and idcollector come from the row. Nothing is generated on insert.
         tempAdapter.InsertCommand = New MySql.Data.MySqlClient.MySqlCommand("INSERT INTO tran_collector SET idtran=@idtran, idcollector=@idcollector", myConn)
@@ -386,7 +387,7 @@ Partial Module ModuleCommands
 
         tempAdapter.UpdateCommand = New MySql.Data.MySqlClient.MySqlCommand("UPDATE tran_collector SET idtran=@idtran, idcollector=@idcollector " & _
                                                                             "WHERE idtran=@idtran", myConn)
-        tempAdapter.UpdateCommand.Parameters.Add("@idtran", MySql.Data.MySqlClient.MySqlDbType.Bit, 1, "idtran")
+        tempAdapter.UpdateCommand.Parameters.Add("@idtran", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idtran")
         tempAdapter.UpdateCommand.Parameters.Add("@idcollector", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idcollector")
         Return tempAdapter
     End Function
