@@ -6,6 +6,7 @@ Public Class LoginTests
 
     Private Shared Sub SetRootPassword(ByVal password As String)
         RootSql("ALTER USER root@localhost IDENTIFIED VIA mysql_native_password USING PASSWORD('" & password & "') OR unix_socket; FLUSH PRIVILEGES;")
+        MySqlConnection.ClearAllPools()
     End Sub
 
     Private Shared Function NewLogin(ByVal user As String, ByVal password As String) As frmLogin
@@ -77,6 +78,8 @@ Public Class LoginTests
         RootSql("DROP DATABASE IF EXISTS citrussldb;")
         Dim login = NewLogin("root", "first-root")
         Dim texts = WithMsgBoxes(Sub() login.OK.PerformClick())
+        ' The install ends the program with Application.Exit; its quit message is taken here.
+        Pump()
         Assert.StartsWith("Database creation was successful.", texts.Single())
         Assert.True(CanConnect("root", InstalledRoot))
         Assert.True(CanConnect("admin", "admin" & gsPw))
