@@ -5,6 +5,9 @@ Public Class MDIParent1
     ''' </summary>
     Private Sub MDIParent1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If frmLogin.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+            ' After the install's Application.Exit this window is already gone, and under Mono the
+            ' message loop would go on without any window.
+            If Me.IsDisposed Then End
             Me.Close()
             Exit Sub
         End If
