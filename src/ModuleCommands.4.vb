@@ -131,6 +131,21 @@ Partial Module ModuleCommands
 
         Return da
     End Function
+    ''' <summary>
+    ''' Read-only list of a project's clients for picking one. The caller sets @idproject and
+    ''' @client_code before Fill; @client_code is one LIKE pattern tested against both the code and
+    ''' the name.
+    ''' </summary>
+    Public Function CreateAdapterCommands_ClientSelect() As MySqlDataAdapter
+        Dim da As New MySqlDataAdapter
+
+        ' Define SelectCommand.
+        da.SelectCommand = New MySqlCommand("SELECT c.idclient,c.client_code,c.account_name FROM client c WHERE c.idproject=@idproject AND (c.client_code like @client_code OR c.account_name like @client_code) ORDER BY c.account_name", myConn)
+        da.SelectCommand.Parameters.Add("@idproject", MySqlDbType.Int16, 2, "idproject")
+        da.SelectCommand.Parameters.Add("@client_code", MySqlDbType.VarString, 60, "client_code")
+
+        Return da
+    End Function
     Public Function CreateAdapterCommands_Client_BillingList(ByVal sort_by_code As Boolean, ByVal group_area_id As String, ByVal client_type_id As String, ByVal test_only As Boolean, ByVal test_client_code As String) As MySqlDataAdapter
         Dim da As New MySqlDataAdapter
         Dim join_type As String
