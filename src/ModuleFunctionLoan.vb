@@ -1341,6 +1341,9 @@ Module ModuleFunctionLoan
         Return temp
     End Function
 
+    ''' <summary>
+    ''' Age in whole years on curr_date: one less while that year's birthday is still ahead.
+    ''' </summary>
     Public Function Get_Age(birthdate As Date, curr_date As Date) As Integer
         Dim born_month As Integer = 0
         Dim current_month As Integer = 0
@@ -1350,8 +1353,11 @@ Module ModuleFunctionLoan
         born_month = Month(birthdate)
         current_month = Month(curr_date)
         If born_month = current_month Then
+            If curr_date.Day < birthdate.Day Then diffs_year -= 1
+        ElseIf current_month < born_month Then
+            diffs_year -= 1
         End If
-
+        Return diffs_year
     End Function
 
     ''' <summary>

@@ -1,0 +1,22 @@
+''' <summary>
+''' ModuleCommands.LogIn connects to localhost itself, so this test needs the default server (3306).
+''' </summary>
+Public Class ModuleCommandsLogInTests
+    <Fact>
+    Public Sub LogIn_OpensAsAdminAndSetsTheSession()
+        Reset()
+        Exec("INSERT INTO sys_variable(variable_name, variable_values) VALUES('company_name', 'Citrus Lending')")
+        RootSql("ALTER USER 'admin'@'%' IDENTIFIED BY 'DB_PASSWORD_PLACEHOLDER" & gsPw & "';")
+        myConn.Close()
+        gbAdminStatus = False
+        gsUserID = Nothing
+        ProjectID = Nothing
+        gsCompanyName = Nothing
+        Assert.Empty(WithMsgBoxes(AddressOf LogIn))
+        Assert.Equal(ConnectionState.Open, myConn.State)
+        Assert.Equal("admin@%", Scalar("SELECT CURRENT_USER()"))
+        Assert.Equal("citrussldb", myConn.Database)
+        Assert.True(gbAdminStatus)
+        Assert.Equal({"1", DraraTro.My.MySettings.Default.ProjectID, "Citrus Lending"}, {gsUserID, ProjectID, gsCompanyName})
+    End Sub
+End Class
