@@ -5,7 +5,7 @@ Public Class ModuleCommandsLogInTests
     <Fact>
     Public Sub LogIn_OpensAsAdminAndSetsTheSession()
         Reset()
-        Exec("INSERT INTO sys_variable(variable_name, variable_values) VALUES('company_name', 'Citrus Lending')")
+        Exec("UPDATE sys_variable SET variable_values='Citrus Lending' WHERE variable_name='company_name'")
         RootSql("ALTER USER 'admin'@'%' IDENTIFIED BY 'DB_PASSWORD_PLACEHOLDER" & gsPw & "';")
         myConn.Close()
         gbAdminStatus = False

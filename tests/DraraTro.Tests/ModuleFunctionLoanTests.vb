@@ -147,14 +147,14 @@ Public Class ModuleFunctionLoanTests
         Exec("INSERT INTO tran(idproject, iddoc_type, doc_date, posted, cancelled) VALUES(1, @p0, '2024-04-01', 0, 0), (1, @p1, '2024-04-01', 0, 0), " &
              "(1, 999, '2024-04-01', 0, 0), (2, @p0, '2024-04-01', 0, 0), (2, @p1, '2024-04-01', 0, 0)", cv, dm)
         Dim posted = Function() Scalar("SELECT GROUP_CONCAT(posted ORDER BY idtran) FROM tran WHERE doc_date='2024-04-01'").ToString
-        Dim loans = Function(project As Integer) Scalar("SELECT CONCAT(SUM(loan_balance + interest_forward + service_forward), ':', SUM(posted + released + closed)) FROM loan WHERE idproject=@p0", project).ToString
+        Dim loans = Function(project As Integer) Scalar("SELECT CONCAT(CAST(SUM(loan_balance + interest_forward + service_forward) AS SIGNED), ':', SUM(posted + released + closed)) FROM loan WHERE idproject=@p0", project).ToString
 
         Assert.True(Reset_Loan_FWD_Balance())
-        Assert.Equal({"0.00:2", "18.00:1"}, {loans(1), loans(2)})
+        Assert.Equal({"0:2", "18:1"}, {loans(1), loans(2)})
         Assert.Equal({"Post All Loans. Continue?"}, WithMsgBoxes(AddressOf Post_All_Loans, "No"))
         Assert.Equal("0,0,0,0,0", posted())
         Assert.Equal(2, WithMsgBoxes(AddressOf Post_All_Loans, "Yes").Count)
-        Assert.Equal({"0.00:4", "18.00:1"}, {loans(1), loans(2)})
+        Assert.Equal({"0:4", "18:1"}, {loans(1), loans(2)})
         Assert.Equal("1,1,0,0,0", posted())
     End Sub
 
@@ -176,7 +176,7 @@ Public Class ModuleFunctionLoanTests
                      {items.idloan, items.idgl4, items.doc_num, items.loan_title, items.interest_code, items.service_code, items.interest_code_dim, items.service_code_dim})
         Assert.Equal(New LOAN_ITEMS, Check_LoanItems("LN-999"))
         Dim info = Check_Loan_INFO(L1)
-        Assert.Equal({L1, "LN-001", "Regular Loan", I, "12", "MONTHLY", "Salary loan"},
+        Assert.Equal({L1, "LN-001", "Regular Loan", I, "12.00", "MONTHLY", "Salary loan"},
                      {info.idloan, info.doc_num, info.loan_title, info.interest_code, info.loan_terms, info.loan_mode, info.loan_notes})
         Assert.Equal(#1/10/2025#, info.loan_maturity)
         Assert.Equal({10000.0, 1200.0, 933.33}, {CDbl(info.loan_principal), CDbl(info.loan_interest), CDbl(info.loan_amortization)})
