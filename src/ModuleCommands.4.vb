@@ -318,4 +318,17 @@ Partial Module ModuleCommands
         Return da
     End Function
 
+    ''' <summary>
+    ''' One client by @idclient, with the columns of CreateAdapterCommands_Client_ALL, written through
+    ''' its insert, update and delete commands.
+    ''' </summary>
+    Public Function CreateAdapterCommands_Client() As MySqlDataAdapter
+        Dim da As MySqlDataAdapter = CreateAdapterCommands_Client_ALL()
+
+        da.SelectCommand = New MySqlCommand("SELECT c.idclient,c.idproject,c.client_code,c.account_name,c.client_category,c.head_account,c.employee_id,c.atm_number,c.lastname,c.firstname,c.midname,c.birthdate,c.gender,c.civilstatus,c.spousename,c.education,c.occupation,c.street,c.town,c.city,c.country,c.zipcode,c.businessname,c.businesstype,c.businessstreet,c.businesstown,c.businesscity,c.businesscountry,c.businesszipcode,c.businesstelephone,c.businessfax,c.telephonehome,c.mobilephone,c.email,c.withvehicle,c.exclude,c.idgroup_area,c.idcluster,c.idrank,c.idusers,c.membership,c.closed,c.date_created,c.last_update,c.idclient_category,c.idcivil_status,c.idgender,c.supplier, u.user_name, c.idclient_type,c.idclient_branch FROM client c LEFT JOIN users u ON c.idusers=u.idusers WHERE c.idclient=@idclient", myConn)
+        da.SelectCommand.Parameters.Add("@idclient", MySqlDbType.Int16, 2, "idclient")
+
+        Return da
+    End Function
+
 End Module
