@@ -22,6 +22,7 @@ Partial Class MDIParent1
         Me.MenuStrip = New System.Windows.Forms.MenuStrip()
         Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ServerDateTimeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ClientVerificationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ShortCutKeysToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -41,9 +42,14 @@ Partial Class MDIParent1
         '
         'FileMenu
         '
-        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ServerDateTimeToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ClientVerificationToolStripMenuItem, Me.ServerDateTimeToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileMenu.Name = "FileMenu"
         Me.FileMenu.Text = "&File"
+        '
+        'ClientVerificationToolStripMenuItem
+        '
+        Me.ClientVerificationToolStripMenuItem.Name = "ClientVerificationToolStripMenuItem"
+        Me.ClientVerificationToolStripMenuItem.Text = "&Client Verification"
         '
         'ServerDateTimeToolStripMenuItem
         '
@@ -101,6 +107,7 @@ Partial Class MDIParent1
     End Sub
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClientVerificationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ServerDateTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem

@@ -14,6 +14,12 @@ Public Class MDIParent1
         ProjectID = My.Settings.ProjectID
     End Sub
 
+    Private Sub ClientVerificationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClientVerificationToolStripMenuItem.Click
+        Dim frm As New frmClientVerification3
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
     Private Sub ServerDateTimeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ServerDateTimeToolStripMenuItem.Click
         DialogServerTimeCheck.ShowDialog(Me)
     End Sub
