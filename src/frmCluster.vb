@@ -1,56 +1,28 @@
 Imports MySql.Data.MySqlClient
 
 Public Class frmCluster
+    Inherits frmLookupList
     Public idgroup_area_pass As String
 
-    Private myAdapter As MySqlDataAdapter
-    Private myDataTable As DataTable
-    Private myBindingSource As New BindingSource
-
-    ''' <summary>
-    ''' The rows are read anew each time the dialog opens; rows added or edited in the grid are
-    ''' written by Save.
-    ''' </summary>
-    Private Sub frmCluster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Try
-            myAdapter = CreateAdapterCommands_Cluster()
-            myAdapter.SelectCommand.Parameters("@cluster").Value = "%"
-            myAdapter.SelectCommand.Parameters("@idgroup_area").Value = idgroup_area_pass
-            myDataTable = New DataTable
-            myAdapter.Fill(myDataTable)
-            ' closed is NOT NULL in the table, so a new row starts open.
-            myDataTable.Columns("closed").DefaultValue = False
-            myDataTable.Columns("idgroup_area").DefaultValue = idgroup_area_pass
-            myBindingSource.DataSource = myDataTable
-            DataGridView1.DataSource = myBindingSource
-            DataGridView1.Columns("idcluster").Visible = False
-            DataGridView1.Columns("idusers").Visible = False
-            DataGridView1.Columns("idgroup_area").Visible = False
-            ' Without a group area there is none for a new cluster to belong to.
-            ButtonAdd.Enabled = idgroup_area_pass <> ""
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+    Public Sub New()
+        Me.Text = "Cluster"
     End Sub
 
-    ''' <summary>
-    ''' The new row is added through the binding source and typed into in the grid; the grid's own
-    ''' new row loses what is typed into it under Mono.
-    ''' </summary>
-    Private Sub ButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAdd.Click
-        myBindingSource.AddNew()
-    End Sub
+    Protected Overrides Function CreateAdapter() As MySqlDataAdapter
+        Dim da As MySqlDataAdapter = CreateAdapterCommands_Cluster()
+        da.SelectCommand.Parameters("@cluster").Value = "%"
+        da.SelectCommand.Parameters("@idgroup_area").Value = idgroup_area_pass
+        Return da
+    End Function
 
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Try
-            DataGridView1.EndEdit()
-            myBindingSource.EndEdit()
-            myAdapter.Update(myDataTable)
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
-        Catch ex As Exception
-            ' The dialog stays open so that the rows can be corrected and saved again.
-            MsgBox(ErrorMessage(ex))
-        End Try
+    Protected Overrides Sub PrepareGrid()
+        ' closed is NOT NULL in the table, so a new row starts open.
+        myDataTable.Columns("closed").DefaultValue = False
+        myDataTable.Columns("idgroup_area").DefaultValue = idgroup_area_pass
+        DataGridView1.Columns("idcluster").Visible = False
+        DataGridView1.Columns("idusers").Visible = False
+        DataGridView1.Columns("idgroup_area").Visible = False
+        ' Without a group area there is none for a new cluster to belong to.
+        ButtonAdd.Enabled = idgroup_area_pass <> ""
     End Sub
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmClientBranch
+Partial Class frmLookupList
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -72,7 +72,7 @@ Partial Class frmClientBranch
         Me.ButtonAdd.TabIndex = 2
         Me.ButtonAdd.Text = "Add"
         '
-        'frmClientBranch
+        'frmLookupList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -82,10 +82,9 @@ Partial Class frmClientBranch
         Me.Controls.Add(Me.FlowLayoutPanel1)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmClientBranch"
+        Me.Name = "frmLookupList"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Client Branch"
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.FlowLayoutPanel1.ResumeLayout(False)
         Me.ResumeLayout(False)
