@@ -105,7 +105,7 @@ Partial Module ModuleCommands
         Dim myAdapterCommand As New MySqlDataAdapter
 
         'SELECT
-        myAdapterCommand.SelectCommand = New MySqlCommand("SELECT l.idloan,l.total_loan_amount,l.loan_amount,l.date_granted,l.maturity,l.terms,if(l.diminishing,(l.amortization+l.service_fee),(l.principal+l.interest+l.service_fee)) as amortization,l.addon,d.doc_num,g.short_name,l.idgl4,l.idclient,l.principal,l.interest,l.service_fee,l.diminishing,l.closed,l.service_add_on, l.service_amount FROM loan l LEFT JOIN doc_num d ON l.iddoc_num=d.iddoc_num LEFT JOIN gl4 g ON l.idgl4=g.idgl4 WHERE l.idclient=@idclient AND l.idproject=@idproject AND l.closed='0' AND l.released='1' AND l.posted='1' ORDER BY l.date_granted ", myConn)
+        myAdapterCommand.SelectCommand = New MySqlCommand("SELECT l.idloan,l.total_loan_amount,l.loan_amount,l.date_granted,l.maturity,l.terms,if(l.diminishing,(l.amortization+l.service_fee),(l.principal+l.interest+l.service_fee)) as amortization,l.addon,d.doc_num,g.short_name,l.idgl4,l.idclient,l.principal,l.interest,l.service_fee,l.diminishing,l.closed,l.service_add_on, l.service_amount,l.service_rate FROM loan l LEFT JOIN doc_num d ON l.iddoc_num=d.iddoc_num LEFT JOIN gl4 g ON l.idgl4=g.idgl4 WHERE l.idclient=@idclient AND l.idproject=@idproject AND l.closed='0' AND l.released='1' AND l.posted='1' ORDER BY l.date_granted ", myConn)
         myAdapterCommand.SelectCommand.Parameters.Add("@idclient", MySqlDbType.Int16, 2, "idclient")
         myAdapterCommand.SelectCommand.Parameters.Add("@idproject", MySqlDbType.Int16, 2, "idproject")
 
@@ -298,7 +298,7 @@ Partial Module ModuleCommands
         Dim myAdapterCommand As New MySqlDataAdapter
 
         'SELECT
-        myAdapterCommand.SelectCommand = New MySqlCommand("SELECT l.idloan,l.total_loan_amount,l.loan_amount,l.date_granted,l.maturity,l.terms,if(l.diminishing,(l.amortization+l.service_fee),(l.principal+l.interest+l.service_fee)) as amortization,l.addon,d.doc_num,g.short_name,l.idgl4,l.idclient,l.principal,l.interest,l.service_fee,l.diminishing,l.closed,l.service_add_on FROM loan l LEFT JOIN doc_num d ON l.iddoc_num=d.iddoc_num LEFT JOIN gl4 g ON l.idgl4=g.idgl4 WHERE l.idclient=@idclient AND l.idproject=@idproject AND l.closed='1' AND l.released='1' AND l.posted='1' ORDER BY l.date_granted ", myConn)
+        myAdapterCommand.SelectCommand = New MySqlCommand("SELECT l.idloan,l.total_loan_amount,l.loan_amount,l.date_granted,l.maturity,l.terms,if(l.diminishing,(l.amortization+l.service_fee),(l.principal+l.interest+l.service_fee)) as amortization,l.addon,d.doc_num,g.short_name,l.idgl4,l.idclient,l.principal,l.interest,l.service_fee,l.diminishing,l.closed,l.service_add_on,l.service_rate FROM loan l LEFT JOIN doc_num d ON l.iddoc_num=d.iddoc_num LEFT JOIN gl4 g ON l.idgl4=g.idgl4 WHERE l.idclient=@idclient AND l.idproject=@idproject AND l.closed='1' AND l.released='1' AND l.posted='1' ORDER BY l.date_granted ", myConn)
         myAdapterCommand.SelectCommand.Parameters.Add("@idclient", MySqlDbType.Int16, 2, "idclient")
         myAdapterCommand.SelectCommand.Parameters.Add("@idproject", MySqlDbType.Int16, 2, "idproject")
 

@@ -7,6 +7,16 @@ Partial Public Class frmClientVerification3
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        ' The grids' lists are replaced at each search and choice; see ResetSafeBindingSource.
+        Me.myBindingSourceBeneficiary = New ResetSafeBindingSource()
+        Me.myBindingSourceAccounts = New ResetSafeBindingSource()
+        Me.myBindingSourceAccountsDetails = New ResetSafeBindingSource()
+        Me.myBindingSourceDebitAccounts = New ResetSafeBindingSource()
+        Me.myBindingSourceDebitAccountsDetails = New ResetSafeBindingSource()
+        Me.myBindingSourceLoans = New ResetSafeBindingSource()
+        Me.myBindingSourceLoansDetails = New ResetSafeBindingSource()
+        Me.myBindingSourceLoanHistory = New ResetSafeBindingSource()
+        Me.myBindingSourceLoanHistoryDetails = New ResetSafeBindingSource()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.TextBoxClientCodeHead = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -188,12 +198,12 @@ Partial Public Class frmClientVerification3
         Me.TextBoxClientNameHead.Location = New System.Drawing.Point(300, 13)
         Me.TextBoxClientNameHead.Name = "TextBoxClientNameHead"
         Me.TextBoxClientNameHead.ReadOnly = True
-        Me.TextBoxClientNameHead.Size = New System.Drawing.Size(400, 20)
+        Me.TextBoxClientNameHead.Size = New System.Drawing.Size(320, 20)
         Me.TextBoxClientNameHead.TabIndex = 4
         '
         'ButtonSearch
         '
-        Me.ButtonSearch.Location = New System.Drawing.Point(716, 10)
+        Me.ButtonSearch.Location = New System.Drawing.Point(636, 10)
         Me.ButtonSearch.Name = "ButtonSearch"
         Me.ButtonSearch.Size = New System.Drawing.Size(90, 26)
         Me.ButtonSearch.TabIndex = 5
@@ -202,7 +212,7 @@ Partial Public Class frmClientVerification3
         '
         'ButtonRefreshClient
         '
-        Me.ButtonRefreshClient.Location = New System.Drawing.Point(812, 10)
+        Me.ButtonRefreshClient.Location = New System.Drawing.Point(732, 10)
         Me.ButtonRefreshClient.Name = "ButtonRefreshClient"
         Me.ButtonRefreshClient.Size = New System.Drawing.Size(110, 26)
         Me.ButtonRefreshClient.TabIndex = 6
@@ -319,7 +329,11 @@ Partial Public Class frmClientVerification3
         '
         'DateTimePickerMembership
         '
-        Me.DateTimePickerMembership.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        ' Under Mono the bound date comes to Text as DateTimeConverter writes it, yyyy-MM-dd in the
+        ' invariant culture (the C locale) and the short date pattern in any other, and Text parses it
+        ' in exactly the picker's format.
+        Me.DateTimePickerMembership.CustomFormat = If(System.Globalization.CultureInfo.CurrentCulture Is System.Globalization.CultureInfo.InvariantCulture, "yyyy-MM-dd", System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern)
+        Me.DateTimePickerMembership.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePickerMembership.Location = New System.Drawing.Point(130, 198)
         Me.DateTimePickerMembership.Name = "DateTimePickerMembership"
         Me.DateTimePickerMembership.Size = New System.Drawing.Size(160, 20)
@@ -512,7 +526,7 @@ Partial Public Class frmClientVerification3
         Me.PictureBoxSignature.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBoxSignature.Location = New System.Drawing.Point(740, 40)
         Me.PictureBoxSignature.Name = "PictureBoxSignature"
-        Me.PictureBoxSignature.Size = New System.Drawing.Size(320, 140)
+        Me.PictureBoxSignature.Size = New System.Drawing.Size(240, 140)
         Me.PictureBoxSignature.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.PictureBoxSignature.TabIndex = 43
         Me.PictureBoxSignature.TabStop = False
@@ -1299,6 +1313,7 @@ Partial Public Class frmClientVerification3
         'DataGridViewBeneficiary
         '
         Me.DataGridViewBeneficiary.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DataGridViewBeneficiary.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewBeneficiary.Location = New System.Drawing.Point(3, 31)
         Me.DataGridViewBeneficiary.Name = "DataGridViewBeneficiary"
         Me.DataGridViewBeneficiary.Size = New System.Drawing.Size(1000, 140)
@@ -1443,6 +1458,7 @@ Partial Public Class frmClientVerification3
         Me.Name = "frmClientVerification3"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Client Verification"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.DataGridViewAccounts, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DataGridViewAccountsDetails, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DataGridViewLoans, System.ComponentModel.ISupportInitialize).EndInit()
