@@ -370,13 +370,16 @@ Partial Public Class frmClientVerification3
     End Sub
 
     ''' <summary>
-    ''' This resets only the first set of balance boxes. The history boxes keep their values.
+    ''' This resets both sets of balance boxes, the current loans' and the history's.
     ''' </summary>
     Private Sub RefreshTotals()
 
         TextBoxPrincipalBalance.Text = "0.00"
         TextBoxInterestBalance.Text = "0.00"
         TextBoxServiceBalance.Text = "0.00"
+        TextBoxPrincipalBalance2.Text = "0.00"
+        TextBoxInterestBalance2.Text = "0.00"
+        TextBoxServiceBalance2.Text = "0.00"
 
 
     End Sub

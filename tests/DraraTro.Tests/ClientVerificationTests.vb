@@ -398,7 +398,7 @@ Public Class ClientVerificationTests
                      Choose(screen.DataGridViewLoans, 1)
                      Search(screen, "C-002")
                      Assert.All(grids, Sub(g) Assert.Equal(0, Count(g)))
-                     Assert.Equal({"0.00", "0.00", "0.00", "0.00"}, Texts(screen.TextBoxPrincipalBalance, screen.TextBoxInterestBalance, screen.TextBoxServiceBalance, screen.TextBoxPrincipalBalance2))
+                     Assert.All(boxes, Sub(b) Assert.Equal("0.00", b.Text))
                  End Sub)
     End Sub
 
