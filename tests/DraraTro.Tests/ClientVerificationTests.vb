@@ -110,19 +110,7 @@ Public Class ClientVerificationTests
     ''' The main window after an admin login through frmLogin, and the screen that its menu opens.
     ''' </summary>
     Private Function OpenScreen() As frmClientVerification3
-        RootSql("ALTER USER root@localhost IDENTIFIED VIA mysql_native_password USING PASSWORD('ROOT_PASSWORD') OR unix_socket; FLUSH PRIVILEGES;")
-        myConn.Close()
-        Dim main = DraraTro.My.MyProject.Forms.MDIParent1
-        OnNextForm(Of frmLogin)(Sub(f)
-                                    f.txtServer.Text = Server
-                                    f.UsernameTextBox.Text = "admin"
-                                    f.PasswordTextBox.Text = "admin"
-                                    f.OK.PerformClick()
-                                End Sub)
-        main.Show()
-        Do While Application.OpenForms.OfType(Of frmLogin).Any(Function(f) f.Visible) OrElse Not main.Visible
-            Pump(100)
-        Loop
+        Dim main = LoginToMainWindow()
         main.ClientVerificationToolStripMenuItem.PerformClick()
         Pump(500)
         Return main.MdiChildren.OfType(Of frmClientVerification3).Single()

@@ -4,11 +4,6 @@
 Public Class LoginTests
     Private Const InstalledRoot As String = "ROOT_PASSWORD"
 
-    Private Shared Sub SetRootPassword(ByVal password As String)
-        RootSql("ALTER USER root@localhost IDENTIFIED VIA mysql_native_password USING PASSWORD('" & password & "') OR unix_socket; FLUSH PRIVILEGES;")
-        MySqlConnection.ClearAllPools()
-    End Sub
-
     Private Shared Function NewLogin(ByVal user As String, ByVal password As String) As frmLogin
         If myConn.State <> ConnectionState.Closed Then myConn.Close()
         Dim login As New frmLogin
@@ -49,18 +44,8 @@ Public Class LoginTests
     <Fact>
     Public Sub Start_AdminLoginOpensMainWindowForTheProject()
         Reset()
-        SetRootPassword(InstalledRoot)
-        myConn.Close()
         ProjectID = Nothing
-        Dim main = DraraTro.My.MyProject.Forms.MDIParent1
-        OnNextForm(Of frmLogin)(Sub(f)
-                                    f.txtServer.Text = Server
-                                    f.UsernameTextBox.Text = "admin"
-                                    f.PasswordTextBox.Text = "admin"
-                                    f.OK.PerformClick()
-                                End Sub)
-        main.Show()
-        Pump(2000)
+        Dim main = LoginToMainWindow()
         Try
             Assert.True(main.Visible)
             Assert.Equal("Login successful...", main.StatusInitial.Text)

@@ -43,6 +43,33 @@ Module TestDb
         Return "server=" & Server & ";port=" & Port & ";user id=" & user & ";password=" & password & If(database = "", "", ";database=" & database)
     End Function
 
+    ''' <summary>Root's password for TCP logins; pooled connections made with the old one go.</summary>
+    Public Sub SetRootPassword(ByVal password As String)
+        RootSql("ALTER USER root@localhost IDENTIFIED VIA mysql_native_password USING PASSWORD('" & password & "') OR unix_socket; FLUSH PRIVILEGES;")
+        MySqlConnection.ClearAllPools()
+    End Sub
+
+    ''' <summary>
+    ''' The main window shown and logged in to as admin through its login dialog, with root's
+    ''' password the installed one that the login checks.
+    ''' </summary>
+    Public Function LoginToMainWindow() As MDIParent1
+        SetRootPassword("ROOT_PASSWORD")
+        myConn.Close()
+        Dim main = DraraTro.My.MyProject.Forms.MDIParent1
+        OnNextForm(Of frmLogin)(Sub(f)
+                                    f.txtServer.Text = Server
+                                    f.UsernameTextBox.Text = "admin"
+                                    f.PasswordTextBox.Text = "admin"
+                                    f.OK.PerformClick()
+                                End Sub)
+        main.Show()
+        Do While Application.OpenForms.OfType(Of frmLogin).Any(Function(f) f.Visible) OrElse Not main.Visible
+            Pump(100)
+        Loop
+        Return main
+    End Function
+
     ''' <summary>Runs SQL on myConn and returns the last insert id.</summary>
     Public Function Exec(ByVal sql As String, ByVal ParamArray values() As Object) As Long
         Using cmd As New MySqlCommand(sql, myConn)
