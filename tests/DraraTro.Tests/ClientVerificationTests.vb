@@ -59,7 +59,7 @@ Public Class ClientVerificationTests
         Juan = Exec("INSERT INTO client SET idproject=1, client_code='C-001', account_name='DELA CRUZ, JUAN M.', lastname='DELA CRUZ', firstname='JUAN', midname='MATEO', " &
                     "idclient_category=2, idclient_type=2, idclient_branch=2, idgroup_area=@p0, idcluster=@p1, idrank=2, membership='2019-03-15', employee_id='E-778'", Area2, cluster2B)
         Exec("INSERT INTO client SET idproject=1, client_code='C-002', account_name='REYES, ANA', idclient_category=1, idclient_type=1, idclient_branch=1, " &
-                   "idgroup_area=@p0, idrank=1, membership='2021-07-01', employee_id='E-100', closed=1", area1)
+                   "idgroup_area=@p0, idrank=1, employee_id='E-100', closed=1", area1)
         Exec("INSERT INTO client_image SET idclient=@p0, client_image=@p1, signature=@p2", Juan, Png(40, 30, Drawing.Color.SteelBlue), Png(60, 20, Drawing.Color.DarkRed))
         Exec("INSERT INTO beneficiary(idclient, name, relation, date_entered, idusers) VALUES(@p0, 'MARIA DELA CRUZ', 'SPOUSE', '2020-01-02', 1), (@p0, 'PEDRO DELA CRUZ', 'SON', '2020-01-02', 1)", Juan)
 
