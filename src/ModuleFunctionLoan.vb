@@ -116,7 +116,7 @@ Module ModuleFunctionLoan
                         credit = .Rows(i).Item("credit")
                         ' The closing test uses the loan amount minus the credits posted to the
                         ' loan's own account, with no date cutoff. If no credit has been posted,
-                        ' Get_ClientLoanBalance_Close returns 0.0 rather than the loan amount.
+                        ' Get_ClientLoanBalance_Close returns the whole loan amount.
                         balance = Get_ClientLoanBalance_Close(idloan)
 
                         ' Zero and overpaid (negative) balances both count as fully paid. Example:
@@ -584,14 +584,13 @@ Module ModuleFunctionLoan
             mydb.Fill(myds)
             With myds
                 If .Rows.Count > 0 Then
-                    ' With no posted credits the sum is NULL, and 0.0 is returned instead of the
-                    ' full loan amount.
+                    ' With no posted credits the sum is NULL, and the full loan amount is returned.
                     If Not IsDBNull(.Rows(0).Item("balance")) Then
                         Dim paidAmount As Double = 0.0
                         paidAmount = .Rows(0).Item("balance")
                         loan_amount -= paidAmount
-                        balance = Math.Round(loan_amount, 2)
                     End If
+                    balance = Math.Round(loan_amount, 2)
                 End If
             End With
 
@@ -664,8 +663,8 @@ Module ModuleFunctionLoan
                         Dim paidAmount As Double = 0.0
                         paidAmount = .Rows(0).Item("balance")
                         loan_amount -= paidAmount
-                        balance = Math.Round(loan_amount, 2)
                     End If
+                    balance = Math.Round(loan_amount, 2)
                 End If
             End With
 

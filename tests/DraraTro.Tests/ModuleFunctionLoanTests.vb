@@ -111,8 +111,7 @@ Public Class ModuleFunctionLoanTests
         Entry(paid, P, "2024-01-10", 1000, 0)
         Entry(paid, P, "2024-02-10", 0, 400)
         Entry(paid, P, "2024-03-10", 0, 600)
-        Dim unpaid = Loan("LN-004", 2000)
-        Entry(unpaid, P, "2024-01-10", 2000, 0)
+        Dim unpaid = Loan("LN-004", 2000) ' no posted payment yet
         Dim texts = WithMsgBoxes(Sub() LoanAppClosing(Lines({Nothing}, {paid, "LN-003", P, 0, 600}, {paid, "LN-003", I, 0, 50},
                                                             {unpaid, "LN-004", P, 0, 0}, {L1, "LN-001", P, 0, 1500})))
         Assert.Equal(1, texts.Count)
@@ -123,17 +122,17 @@ Public Class ModuleFunctionLoanTests
     <Fact>
     Public Sub CheckNegativeBalance_FalseOnlyForRowsBelowZero()
         Seed()
-        Dim unpaid = Loan("LN-004", 2000)
-        Entry(unpaid, P, "2024-01-10", 2000, 0)
+        Dim unpaid = Loan("LN-004", 4321.09) ' no posted payment yet
         ' Paying L1 off, a first payment, rows on the interest accounts and emptying the account.
-        Dim texts = WithMsgBoxes(Sub() Assert.True(CheckNegativeBalance(Lines({L1, "LN-001", P, 0, 6000}, {unpaid, "LN-004", P, 0, 500},
+        Dim texts = WithMsgBoxes(Sub() Assert.True(CheckNegativeBalance(Lines({L1, "LN-001", P, 0, 6000}, {unpaid, "LN-004", P, 0, 1000},
             {L1, "LN-001", I, 0, 99999}, {L1, "LN-001", ID, 0, 99999}, {Nothing, Nothing, SV, 750, 0, A, "AR-001"}))))
         Assert.Empty(texts)
-        texts = WithMsgBoxes(Sub() Assert.False(CheckNegativeBalance(Lines({L1, "LN-001", P, 0, 6000.01},
+        texts = WithMsgBoxes(Sub() Assert.False(CheckNegativeBalance(Lines({L1, "LN-001", P, 0, 6000.01}, {unpaid, "LN-004", P, 0, 4321.1},
             {Nothing, Nothing, SV, 750.01, 0, A, "AR-001"}))))
-        Assert.Equal(2, texts.Count)
+        Assert.Equal(3, texts.Count)
         Assert.Contains("-0.01", texts(0))
-        Assert.Contains("AR-001", texts(1))
+        Assert.Contains("LN-004", texts(1))
+        Assert.Contains("AR-001", texts(2))
     End Sub
 
     <Fact>
