@@ -166,11 +166,11 @@ Module Module1
     End Function
 
     ''' <summary>
-    ''' The current project's Cash on Hand account.
+    ''' The current project's cash account, as its project_var row names it.
     ''' </summary>
     Public Function GetCashOnHand() As GL_INFO
-        With FillTable("SELECT idgl4 FROM gl4 WHERE idproject=@idproject AND gl4_name='Cash on Hand'", "@idproject", ProjectID)
-            If .Rows.Count > 0 Then Return GetGLCodeName(.Rows(0).Item("idgl4").ToString)
+        With FillTable("SELECT cash_on_hand FROM project_var WHERE idproject=@idproject AND cash_on_hand IS NOT NULL", "@idproject", ProjectID)
+            If .Rows.Count > 0 Then Return GetGLCodeName(.Rows(0).Item("cash_on_hand").ToString)
         End With
         Return New GL_INFO
     End Function
