@@ -88,7 +88,7 @@ Module ModuleEpsonPrinting
                     StartDocPrinter(hPrinter, 1, udtDocInfo)
                     'Start the page
                     StartPagePrinter(hPrinter)
-                    WritePrinter(hPrinter, intBuffer, intLength, lngIndex)
+                    bolRet = WritePrinter(hPrinter, intBuffer, intLength, lngIndex)
                     EndPagePrinter(hPrinter)
                     'End the print job
                     EndDocPrinter(hPrinter)

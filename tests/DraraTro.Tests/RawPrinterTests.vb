@@ -9,7 +9,7 @@ Public Class RawPrinterTests
         Environment.SetEnvironmentVariable("DRARATRO_SPOOL", spool)
         Try
             Dim job = Chr(27) & "@LOAN RECEIPT No. 0001" & vbCrLf & "Amount:    1,250.00" & vbCrLf & Chr(12)
-            Assert.Empty(WithMsgBoxes(Sub() RawPrinter.PrintRaw("EPSON LX-310", job)))
+            Assert.Empty(WithMsgBoxes(Sub() Assert.True(RawPrinter.PrintRaw("EPSON LX-310", job))))
             Assert.Equal(Text.Encoding.ASCII.GetBytes(job), IO.File.ReadAllBytes(IO.Path.Combine(spool, "EPSON LX-310")))
         Finally
             Environment.SetEnvironmentVariable("DRARATRO_SPOOL", Nothing)
