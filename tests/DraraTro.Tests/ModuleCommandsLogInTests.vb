@@ -5,7 +5,7 @@ Public Class ModuleCommandsLogInTests
     <Fact>
     Public Sub LogIn_OpensAsAdminAndSetsTheSession()
         Reset()
-        Exec("UPDATE sys_variable SET variable_values='Citrus Lending' WHERE variable_name='company_name'")
+        Exec("UPDATE sys_variable SET variable_values='Rural Savings and Loans' WHERE variable_name='company_name'")
         RootSql("ALTER USER 'admin'@'%' IDENTIFIED BY 'DB_PASSWORD_PLACEHOLDER" & gsPw & "';")
         myConn.Close()
         gbAdminStatus = False
@@ -17,6 +17,6 @@ Public Class ModuleCommandsLogInTests
         Assert.Equal("admin@%", Scalar("SELECT CURRENT_USER()"))
         Assert.Equal("citrussldb", myConn.Database)
         Assert.True(gbAdminStatus)
-        Assert.Equal({"1", DraraTro.My.MySettings.Default.ProjectID, "Citrus Lending"}, {gsUserID, ProjectID, gsCompanyName})
+        Assert.Equal({"1", DraraTro.My.MySettings.Default.ProjectID, "Rural Savings and Loans"}, {gsUserID, ProjectID, gsCompanyName})
     End Sub
 End Class
