@@ -1,7 +1,12 @@
 Imports MySql.Data.MySqlClient
 
 Public Class frmAmortization
+    Inherits frmGridDialog
     Public Loan_ID_pass As Integer
+
+    Public Sub New()
+        Me.Text = "Amortization Schedule"
+    End Sub
 
     ''' <summary>
     ''' The schedule of the loan is read each time the dialog opens, in pay_order.

@@ -1,7 +1,13 @@
 Imports MySql.Data.MySqlClient
 
 Public Class frmCoMaker
+    Inherits frmGridDialog
     Public Loan_ID_pass As Integer
+
+    Public Sub New()
+        Me.Text = "Co-Makers"
+        Me.ClientSize = New System.Drawing.Size(640, 300)
+    End Sub
 
     ''' <summary>
     ''' The co-makers of the loan are read each time the dialog opens; the id columns are hidden.

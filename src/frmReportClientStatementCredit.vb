@@ -1,11 +1,20 @@
 Imports MySql.Data.MySqlClient
 
 Public Class frmReportClientStatementCredit
+    Inherits frmGridDialog
     Public idclient_pass As Integer
     Public client_code_pass As String
     Public account_name_pass As String
 
     Private dsStatement As New dsClientStatement
+    Friend WithEvents LabelClient As New System.Windows.Forms.Label With {.Name = "LabelClient", .Dock = DockStyle.Top, .Size = New System.Drawing.Size(800, 30),
+        .Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)}
+
+    Public Sub New()
+        Me.Text = "Client Statement - Credit"
+        Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Controls.Add(LabelClient)
+    End Sub
 
     ''' <summary>
     ''' Each credit (savings) account of the client gives its posted lines, with the balance

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmCoMaker
+Partial Class frmGridDialog
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -55,20 +55,19 @@ Partial Class frmCoMaker
         Me.Cancel_Button.TabIndex = 0
         Me.Cancel_Button.Text = "Close"
         '
-        'frmCoMaker
+        'frmGridDialog
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Cancel_Button
-        Me.ClientSize = New System.Drawing.Size(640, 300)
+        Me.ClientSize = New System.Drawing.Size(800, 400)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.FlowLayoutPanel1)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmCoMaker"
+        Me.Name = "frmGridDialog"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Co-Makers"
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.FlowLayoutPanel1.ResumeLayout(False)
         Me.ResumeLayout(False)
