@@ -162,11 +162,6 @@ Public Class ClientVerificationTests
         Pump(200)
     End Sub
 
-    ''' <summary>The cells of a column as the grid shows them.</summary>
-    Private Shared Function Col(ByVal grid As DataGridView, ByVal column As String) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).FormattedValue)).ToArray()
-    End Function
-
     Private Shared Function Count(ByVal grid As DataGridView) As Integer
         Return grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
     End Function

@@ -24,10 +24,6 @@ Public Class DialogTests
         If failure IsNot Nothing Then Throw failure
     End Function
 
-    Private Shared Function Cells(ByVal grid As DataGridView, ByVal column As String) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
-    End Function
-
     ''' <summary>Adds a row with the dialog's Add button and types a value into it.</summary>
     Private Shared Sub TypeNewRow(ByVal dialog As Form, ByVal column As String, ByVal value As String)
         CType(dialog.Controls.Find("ButtonAdd", True)(0), Button).PerformClick()
@@ -48,9 +44,9 @@ Public Class DialogTests
         Dim byName As String() = Nothing, byCode As String() = Nothing
         Assert.Equal(DialogResult.OK, ShowWith(dialog, Sub(f)
                                                            f.TextBoxSearch.Text = "santos"
-                                                           byName = Cells(f.DataGridView1, "client_code")
+                                                           byName = Col(f.DataGridView1, "client_code")
                                                            f.TextBoxSearch.Text = "-10"
-                                                           byCode = Cells(f.DataGridView1, "client_code")
+                                                           byCode = Col(f.DataGridView1, "client_code")
                                                            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(1).Cells("client_code")
                                                            f.OK_Button.PerformClick()
                                                        End Sub))
@@ -77,7 +73,7 @@ Public Class DialogTests
             Dim listed As String() = Nothing
             Assert.Equal(DialogResult.OK, ShowWith(item.Item1, Sub(f)
                                                                     Dim grid = CType(f.Controls("DataGridView1"), DataGridView)
-                                                                    listed = Cells(grid, column)
+                                                                    listed = Col(grid, column)
                                                                     TypeNewRow(f, column, "NEW")
                                                                     CType(f.Controls.Find("OK_Button", True)(0), Button).PerformClick()
                                                                 End Sub))
@@ -92,7 +88,7 @@ Public Class DialogTests
         Dim cluster As New frmCluster With {.idgroup_area_pass = CStr(north)}
         Dim clusters As String() = Nothing
         Assert.Equal(DialogResult.OK, ShowWith(cluster, Sub(f)
-                                                            clusters = Cells(f.DataGridView1, "cluster")
+                                                            clusters = Col(f.DataGridView1, "cluster")
                                                             TypeNewRow(f, "cluster", "N2")
                                                             f.OK_Button.PerformClick()
                                                         End Sub))
@@ -151,11 +147,11 @@ Public Class DialogTests
         Exec("INSERT INTO comaker SET idloan=@p0, idclient=@p1", otherLoan, other)
 
         Dim orders As String() = Nothing
-        ShowWith(New frmAmortization With {.Loan_ID_pass = CInt(loan)}, Sub(f) orders = Cells(f.DataGridView1, "pay_order"))
+        ShowWith(New frmAmortization With {.Loan_ID_pass = CInt(loan)}, Sub(f) orders = Col(f.DataGridView1, "pay_order"))
         Assert.Equal({"1", "2", "3"}, orders)
 
         Dim makers As String() = Nothing
-        ShowWith(New frmCoMaker With {.Loan_ID_pass = CInt(loan)}, Sub(f) makers = Cells(f.DataGridView1, "account_name"))
+        ShowWith(New frmCoMaker With {.Loan_ID_pass = CInt(loan)}, Sub(f) makers = Col(f.DataGridView1, "account_name"))
         Assert.Equal({"MAKER, ONE"}, makers)
 
         Dim notes As New frmNotes With {.Loan_ID_pass = CInt(loan)}
@@ -197,12 +193,12 @@ Public Class DialogTests
         Dim lines As String() = Nothing
         ShowWith(dialog, Sub(f)
                              heading = f.LabelClient.Text
-                             lines = Cells(f.DataGridView1, "doc_num").Zip(Cells(f.DataGridView1, "balance"), Function(d, b) d & " " & b).ToArray()
+                             lines = Col(f.DataGridView1, "doc_num").Zip(Col(f.DataGridView1, "balance"), Function(d, b) d & " " & b).ToArray()
                          End Sub)
         Assert.Contains("C-1", heading)
         Assert.Contains("SAVER", heading)
         Assert.Equal({"OR-5 1,000.00", "OR-9 800.00", "OR-12 850.00"}, lines)
-        Assert.Equal({"SD", "SD", "SD"}, Cells(dialog.DataGridView1, "gl4_name"))
+        Assert.Equal({"SD", "SD", "SD"}, Col(dialog.DataGridView1, "gl4_name"))
 
         dialog.idclient_pass = CInt(none)
         Dim count As Integer = -1

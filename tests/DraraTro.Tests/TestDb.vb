@@ -132,6 +132,11 @@ Module TestDb
         Return timer
     End Function
 
+    ''' <summary>The cells of a column as the grid shows them.</summary>
+    Public Function Col(ByVal grid As DataGridView, ByVal column As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).FormattedValue)).ToArray()
+    End Function
+
     ''' <summary>Lets the forms that are shown handle their pending messages.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
