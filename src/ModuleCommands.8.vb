@@ -396,9 +396,8 @@ Partial Module ModuleCommands
             myConn.Open()
 
 
-            ' Every login is treated as the administrator with user id "1".
-            gbAdminStatus = True
-            gsUserID = "1"
+            ' The session takes the rights and user id of the user who logged in.
+            GetUserInfo(gsUserLogin)
             ProjectID = My.Settings.ProjectID
             ' This lookup runs only after Open, because it needs the live connection.
             gsCompanyName = GetCustomerInfo("company_name")

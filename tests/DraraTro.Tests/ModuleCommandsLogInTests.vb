@@ -3,20 +3,21 @@
 ''' </summary>
 Public Class ModuleCommandsLogInTests
     <Fact>
-    Public Sub LogIn_OpensAsAdminAndSetsTheSession()
+    Public Sub LogIn_OpensAsAdminAndSetsTheSessionOfTheUserWhoLoggedIn()
         Reset()
         Exec("UPDATE sys_variable SET variable_values='Rural Savings and Loans' WHERE variable_name='company_name'")
+        Dim clerk = Exec("INSERT INTO users(user_login, user_name, admin) VALUES('clerk', 'Loans Clerk', 0)")
         RootSql("ALTER USER 'admin'@'%' IDENTIFIED BY 'DB_PASSWORD_PLACEHOLDER" & gsPw & "';")
         myConn.Close()
-        gbAdminStatus = False
-        gsUserID = Nothing
+        gsUserLogin = "clerk"
         ProjectID = Nothing
         gsCompanyName = Nothing
         Assert.Empty(WithMsgBoxes(AddressOf LogIn))
         Assert.Equal(ConnectionState.Open, myConn.State)
         Assert.Equal("admin@%", Scalar("SELECT CURRENT_USER()"))
         Assert.Equal("citrussldb", myConn.Database)
-        Assert.True(gbAdminStatus)
-        Assert.Equal({"1", DraraTro.My.MySettings.Default.ProjectID, "Rural Savings and Loans"}, {gsUserID, ProjectID, gsCompanyName})
+        ' Reset left the administrator's values; the clerk has no admin rights.
+        Assert.False(gbAdminStatus)
+        Assert.Equal({clerk.ToString, DraraTro.My.MySettings.Default.ProjectID, "Rural Savings and Loans"}, {gsUserID, ProjectID, gsCompanyName})
     End Sub
 End Class
