@@ -111,11 +111,10 @@ Partial Module ModuleCommands
         Return da
     End Function
     ''' <summary>
-    ''' Builds the adapter for the list of active released loans in one project. Its insert, update
-    ''' and delete commands are the same as those in CreateAdapterCommands_Loan_All. Its select
-    ''' returns only part of the columns those commands read. A table filled here has no columns
-    ''' such as principal, interest_rate, notes, idusers or loan_status, which the write parameters
-    ''' name as source columns.
+    ''' Builds the adapter for the list of active released loans in one project. Its insert and
+    ''' delete commands are the same as those in CreateAdapterCommands_Loan_All. Its select returns
+    ''' only part of the loan's columns (not principal, notes or loan_status, for example), so its
+    ''' update writes only the columns the select returns and leaves the others as they are stored.
     ''' </summary>
     Public Function CreateAdapterCommands_Loan_All_Close() As MySql.Data.MySqlClient.MySqlDataAdapter
         Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter
@@ -172,7 +171,7 @@ Partial Module ModuleCommands
         ' The loan is matched on idloan alone, and idproject is rewritten as well. Changing a flag
         ' in the row, for example setting closed to true, removes the loan from this list the next
         ' time it is filled.
-        da.UpdateCommand = New MySql.Data.MySqlClient.MySqlCommand("UPDATE loan SET idproject=@idproject,iddoc_num=@iddoc_num,doc_date=@doc_date,idgl4=@idgl4,idclient=@idclient,idusers=@idusers,idloan_charges_type=@idloan_charges_type,loan_amount=@loan_amount,interest_rate=@interest_rate,service_rate=@service_rate,amortization=@amortization,numberpayment=@numberpayment,idmodepayment=@idmodepayment,principal=@principal,interest=@interest,service_fee=@service_fee,service_amortize=@service_amortize,terms=@terms,date_granted=@date_granted,first_paydate=@first_paydate,maturity=@maturity,notes=@notes,released=@released,restructured=@restructured,litigation=@litigation,closed=@closed,diminishing=@diminishing,addon=@addon,deducted=@deducted,posted=@posted,cancelled=@cancelled,date_created=@date_created,loan_status=@loan_status,loan_balance=@loan_balance,interest_forward=@interest_forward WHERE idloan=@idloan", DraraTro.Module1.myConn)
+        da.UpdateCommand = New MySql.Data.MySqlClient.MySqlCommand("UPDATE loan SET idproject=@idproject,iddoc_num=@iddoc_num,doc_date=@doc_date,idgl4=@idgl4,idclient=@idclient,loan_amount=@loan_amount,amortization=@amortization,terms=@terms,date_granted=@date_granted,maturity=@maturity,released=@released,closed=@closed,diminishing=@diminishing,posted=@posted,cancelled=@cancelled,loan_balance=@loan_balance WHERE idloan=@idloan", DraraTro.Module1.myConn)
         da.UpdateCommand.Parameters.Add("@idloan", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idloan")
         da.UpdateCommand.Parameters.Add("@idproject", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "idproject")
         da.UpdateCommand.Parameters.Add("@iddoc_num", MySql.Data.MySqlClient.MySqlDbType.Int16, 2, "iddoc_num")

@@ -13,7 +13,7 @@ Partial Module ModuleCommands
 
         'create the select command
         tempAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand("SELECT d.doc_num, c.client_code, c.account_name, g.short_name, " & _
-                                                                            " dv.excluded, dv.closed, dv.dlq, dv.dividend, dv.patref, dv.average, dv.mon1, dv.mon2, dv.mon3, dv.mon4, dv.mon5, dv.mon6, dv.mon7, dv.mon8, dv.mon9, dv.mon10, dv.mon11, dv.mon12, dv.iddividend, dv.idgl4, dv.idclient, dv.idaccount_register " & _
+                                                                            " dv.excluded, dv.closed, dv.dlq, dv.dividend, dv.patref, dv.average, dv.mon1, dv.mon2, dv.mon3, dv.mon4, dv.mon5, dv.mon6, dv.mon7, dv.mon8, dv.mon9, dv.mon10, dv.mon11, dv.mon12, dv.iddiv_det, dv.iddividend, dv.idgl4, dv.idclient, dv.idaccount_register " & _
                                                                             "FROM div_det dv " & _
                                                                             "LEFT JOIN client c ON dv.idclient=c.idclient " & _
                                                                             "LEFT JOIN gl4 g ON dv.idgl4=g.idgl4 " & _

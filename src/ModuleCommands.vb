@@ -15,7 +15,7 @@ Partial Module ModuleCommands
         Dim par As MySqlParameter
 
         'Select Command
-        sqlCommand = "SELECT g.gl4_name as bankname, ci.idcheck_out, ci.idtran, ci.idcheck_num, ci.check_date, ci.check_amount, ci.idbank_our, ci.idclient, ci.maker, ci.date_deposited, ci.deposited,ci.cleared, c.account_name as payee, ckn.check_num as check_number, g.idgl4 FROM check_out ci LEFT JOIN client c ON ci.idclient=c.idclient LEFT JOIN bank_our b ON ci.idbank_our=b.idbank_our LEFT JOIN gl4 g ON b.idgl4=g.idgl4 LEFT JOIN check_num ckn ON ci.idcheck_num=ckn.idcheck_num WHERE idtran=@idtran"
+        sqlCommand = "SELECT g.gl4_name as bankname, ci.idcheck_out, ci.idtran, ci.idcheck_num, ci.check_date, ci.check_amount, ci.idbank_our, ci.idclient, ci.maker, ci.date_deposited, ci.deposited,ci.cleared, IFNULL(ci.payee, c.account_name) as payee, ckn.check_num as check_number, g.idgl4 FROM check_out ci LEFT JOIN client c ON ci.idclient=c.idclient LEFT JOIN bank_our b ON ci.idbank_our=b.idbank_our LEFT JOIN gl4 g ON b.idgl4=g.idgl4 LEFT JOIN check_num ckn ON ci.idcheck_num=ckn.idcheck_num WHERE idtran=@idtran"
 
         ' The LEFT JOINs keep a cheque even when its client, bank, ledger account or cheque number
         ' has no match. The joined columns then come back as NULL.
@@ -37,9 +37,8 @@ Partial Module ModuleCommands
         par = adapter.InsertCommand.Parameters.Add("@idbank_our", MySqlDbType.Int16, 2, "idbank_our")
         par = adapter.InsertCommand.Parameters.Add("@idclient", MySqlDbType.Int16, 2, "idclient")
         par = adapter.InsertCommand.Parameters.Add("@maker", MySqlDbType.VarChar, 30, "maker")
-        ' This takes the row's payee column. The select fills that column from
-        ' client.account_name, so saving a fetched row writes the client's account name into
-        ' check_out.payee.
+        ' This takes the row's payee column. The select fills that column from check_out.payee,
+        ' or from client.account_name when the cheque has none.
         par = adapter.InsertCommand.Parameters.Add("@payee", MySqlDbType.VarChar, 60, "payee")
         par = adapter.InsertCommand.Parameters.Add("@date_deposited", MySqlDbType.Date, 10, "date_deposited")
         par = adapter.InsertCommand.Parameters.Add("@deposited", MySqlDbType.Bit, 1, "deposited")
