@@ -274,14 +274,14 @@ Module ModuleFunctionLoan
                 Next
             End With
 
-            ' This is reached only when the loop finishes. After an exception, the initial True is
-            ' returned.
+            ' This is reached only when the loop finishes.
             If has_error Then
                 flagBalanced = False
             End If
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            flagBalanced = False
         Finally
             myds.Dispose()
             mydb.Dispose()
@@ -669,7 +669,8 @@ Module ModuleFunctionLoan
             End With
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' The caller must not take a balance that could not be read as paid.
+            Throw
         Finally
             myds.Dispose()
             mydb.Dispose()

@@ -117,6 +117,11 @@ Public Class ModuleFunctionLoanTests
         Assert.Equal(1, texts.Count)
         Assert.Contains("LN-003", texts(0))
         Assert.Equal(paid, Scalar("SELECT GROUP_CONCAT(idloan) FROM loan WHERE closed=1").ToString)
+        ' A balance that cannot be read closes nothing.
+        Exec("RENAME TABLE trandet_loan TO trandet_loan_gone")
+        texts = WithMsgBoxes(Sub() LoanAppClosing(Lines({unpaid, "LN-004", P, 0, 0})))
+        Assert.Contains("trandet_loan", texts.Single())
+        Assert.Equal(paid, Scalar("SELECT GROUP_CONCAT(idloan) FROM loan WHERE closed=1").ToString)
     End Sub
 
     <Fact>
@@ -133,6 +138,9 @@ Public Class ModuleFunctionLoanTests
         Assert.Contains("-0.01", texts(0))
         Assert.Contains("LN-004", texts(1))
         Assert.Contains("AR-001", texts(2))
+        ' A row that cannot be read is not taken as balanced.
+        texts = WithMsgBoxes(Sub() Assert.False(CheckNegativeBalance(Lines({L1, "LN-001", P, Nothing, 100}))))
+        Assert.Single(texts)
     End Sub
 
     <Fact>
