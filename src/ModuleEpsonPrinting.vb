@@ -72,28 +72,31 @@ Module ModuleEpsonPrinting
 
             With udtDocInfo
                 'Text to be printed
-                intLength = origString.Length
+                intLength = System.Text.Encoding.Default.GetByteCount(origString)
                 ' Converts to the system ANSI code page; characters it cannot hold are
-                ' substituted. In a single-byte code page the char count equals the byte count.
+                ' substituted. The length above counts the bytes of that code page.
                 intBuffer = System.Runtime.InteropServices.Marshal.StringToCoTaskMemAnsi(origString)
 
                 .pDocName = "Print Document"
                 .pDataType = "RAW"
 
                 Try
-                    ' Each Start call is matched by its End call in reverse order before the
-                    ' printer is closed.
-                    OpenPrinter(printerName, hPrinter, 0)
-                    'Start the print job
-                    StartDocPrinter(hPrinter, 1, udtDocInfo)
-                    'Start the page
-                    StartPagePrinter(hPrinter)
-                    bolRet = WritePrinter(hPrinter, intBuffer, intLength, lngIndex)
-                    EndPagePrinter(hPrinter)
-                    'End the print job
-                    EndDocPrinter(hPrinter)
-                    'Close the printer
-                    ClosePrinter(hPrinter)
+                    ' Each Start call that succeeded is matched by its End call in reverse order
+                    ' before the printer is closed; a call that fails leaves the result False.
+                    If OpenPrinter(printerName, hPrinter, 0) Then
+                        'Start the print job
+                        If StartDocPrinter(hPrinter, 1, udtDocInfo) Then
+                            'Start the page
+                            If StartPagePrinter(hPrinter) Then
+                                bolRet = WritePrinter(hPrinter, intBuffer, intLength, lngIndex)
+                                EndPagePrinter(hPrinter)
+                            End If
+                            'End the print job
+                            EndDocPrinter(hPrinter)
+                        End If
+                        'Close the printer
+                        ClosePrinter(hPrinter)
+                    End If
                 Catch ex As Exception
                     'MsgBox informing of error
                     MsgBox("Error occurred: " & ex.ToString)
