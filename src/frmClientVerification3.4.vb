@@ -261,7 +261,7 @@ Partial Public Class frmClientVerification3
                 Dim myData As Byte() = Nothing
                 Dim ms As New System.IO.MemoryStream()
                 PictureBoxClient.Image.Save(ms, PictureBoxClient.Image.RawFormat)
-                myData = ms.GetBuffer()
+                myData = ms.ToArray()
                 ms.Close()
                 If myDataSetClientImage.Tables(0).Rows.Count > 0 Then
                     myDataSetClientImage.Tables(0).Rows(0).Item("client_image") = myData
@@ -281,7 +281,7 @@ Partial Public Class frmClientVerification3
                 Dim myData As Byte() = Nothing
                 Dim ms As New System.IO.MemoryStream()
                 PictureBoxSignature.Image.Save(ms, PictureBoxSignature.Image.RawFormat)
-                myData = ms.GetBuffer()
+                myData = ms.ToArray()
                 ms.Close()
                 If myDataSetClientImage.Tables(0).Rows.Count > 0 Then
                     myDataSetClientImage.Tables(0).Rows(0).Item("signature") = myData

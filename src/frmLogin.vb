@@ -99,6 +99,7 @@ Public Class frmLogin
                 Me.DialogResult = Windows.Forms.DialogResult.None
             End If
         Catch myerror As MySqlException
+            myConn.Close()
             MsgBox(ErrorMessage(myerror), MsgBoxStyle.Exclamation, Me.Text)
             Me.DialogResult = Windows.Forms.DialogResult.None
         Finally
