@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
 
-Module ModuleCommands
+Partial Module ModuleCommands
 
 #Region "Command Generators"
 
