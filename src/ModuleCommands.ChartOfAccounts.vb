@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
 Partial Module ModuleCommands

@@ -148,12 +148,12 @@ Partial Module ModuleCommands
     End Function
     Public Function CreateAdapterCommands_Client_BillingList(ByVal sort_by_code As Boolean, ByVal group_area_id As String, ByVal client_type_id As String, ByVal test_only As Boolean, ByVal test_client_code As String) As MySqlDataAdapter
         Dim da As New MySqlDataAdapter
-        Dim join_type As String
-        Dim join_group_area As String = ""
+        Dim condition_client_type As String
+        Dim condition_group_area As String = ""
         ' VB compares a String with Nothing as if Nothing were "", so both Nothing and an empty
         ' string skip the group area filter. The same holds for client_type_id further down.
         If group_area_id <> Nothing Then
-            join_group_area = "AND c.idgroup_area=@filter_group_area "
+            condition_group_area = "AND c.idgroup_area=@filter_group_area "
         End If
         Dim order_by As String = ""
         If sort_by_code Then
@@ -161,19 +161,19 @@ Partial Module ModuleCommands
         Else
             order_by = "ORDER BY c.account_name ASC"
         End If
-        join_type = ""
+        condition_client_type = ""
         If client_type_id <> Nothing Then
-            join_type = "AND c.idclient_type=@filter_client_type "
+            condition_client_type = "AND c.idclient_type=@filter_client_type "
         End If
-        Dim only_test_cl As String = ""
+        Dim condition_test_client As String = ""
         ' With test_only set, only rows whose client_code equals test_client_code are listed, on
         ' top of any area and type filters.
         If test_only Then
-            only_test_cl = "AND client_code=@filter_client_code "
+            condition_test_client = "AND client_code=@filter_client_code "
         End If
 
         ' Define SelectCommand.
-        da.SelectCommand = New MySqlCommand("SELECT c.idclient,c.idproject,c.client_code,c.account_name, c.employee_id FROM client c WHERE idproject=@idproject " & only_test_cl & join_group_area & join_type & order_by, myConn)
+        da.SelectCommand = New MySqlCommand("SELECT c.idclient,c.idproject,c.client_code,c.account_name, c.employee_id FROM client c WHERE idproject=@idproject " & condition_test_client & condition_group_area & condition_client_type & order_by, myConn)
         ' @idproject gets no value here, so the caller sets it before Fill. The filter parameters
         ' below already carry their values.
         da.SelectCommand.Parameters.Add("@idproject", MySqlDbType.Int16, 2, "idproject")

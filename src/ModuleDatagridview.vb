@@ -392,15 +392,10 @@ Module ModuleDatagridview
             End If
             .Margin = New System.Windows.Forms.Padding(6, 3, 6, 3)
 
-            Dim intTemp As Integer
-
             ' RowTemplate.Height is not set in this sub, so the caller's template height is used
-            ' as is.
-            intTemp = (.RowTemplate.Height + 1)
-
-            ' One slot more than line_number is left for the header. Example: template 25,
+            ' as is. One slot more than line_number is left for the header. Example: template 25,
             ' line_number 4 gives 26 * 5 = 130 px; line_number 0 gives one slot.
-            .Size = New Size(1000, intTemp * (line_number + 1))
+            .Size = New Size(1000, (.RowTemplate.Height + 1) * (line_number + 1))
 
 
             .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right

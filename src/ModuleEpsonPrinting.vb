@@ -63,7 +63,7 @@ Module ModuleEpsonPrinting
         ''' exception instead of a message box.
         ''' </summary>
         Public Shared Function PrintRaw(ByVal printerName As String, ByVal origString As String) As Boolean
-            Dim lngIndex As Int32
+            Dim bytesWritten As Int32
             Dim hPrinter As IntPtr
             Dim bolRet As Boolean
             Dim intBuffer As IntPtr
@@ -88,7 +88,7 @@ Module ModuleEpsonPrinting
                         If StartDocPrinter(hPrinter, 1, udtDocInfo) Then
                             'Start the page
                             If StartPagePrinter(hPrinter) Then
-                                bolRet = WritePrinter(hPrinter, intBuffer, intLength, lngIndex)
+                                bolRet = WritePrinter(hPrinter, intBuffer, intLength, bytesWritten)
                                 EndPagePrinter(hPrinter)
                             End If
                             'End the print job

@@ -62,13 +62,11 @@ Module ModuleFunctionLoan
         Dim myds As New DataTable
         Dim mydb As New MySqlDataAdapter
         Dim mycmd As New MySqlCommand
-        Dim has_error As Boolean = False
 
         Try
             Dim serverDate As Date = GetServerDate()
             Dim idloan As String = ""
             Dim doc_num_loan As String = ""
-            Dim idgl4 As String = ""
             Dim gl4_name As String = ""
 
             Dim balance As Double = 0.0
@@ -619,8 +617,6 @@ Module ModuleFunctionLoan
             mycmd.Connection = myConn
 
             Dim idgl4 As String = ""
-            Dim gl4_name As String = ""
-            Dim diminishing As String = ""
             Dim addon As Boolean = False
             Dim loan_amount As Double
 
@@ -1043,7 +1039,7 @@ Module ModuleFunctionLoan
     Public Sub Post_All_Loans()
         Dim mycmd As New MySqlCommand
         Dim cv_id As String = ""
-        Dim fd_id As String = ""
+        Dim dmcm_id As String = ""
 
         Try
             If MsgBox("Post All Loans. Continue?", MsgBoxStyle.YesNo, "Post All Loans") = MsgBoxResult.Yes Then
@@ -1061,7 +1057,7 @@ Module ModuleFunctionLoan
                 ' The lookup names must match the document type names exactly; the result is
                 ' passed straight into the filter.
                 cv_id = GetDocTypeID("CASH DISBURSEMENT")
-                fd_id = GetDocTypeID("DM/CM")
+                dmcm_id = GetDocTypeID("DM/CM")
 
                 mycmd.CommandText = "UPDATE tran SET posted='1' WHERE idproject=@idproject AND iddoc_type=@iddoc_type"
                 mycmd.Parameters.Clear()
@@ -1072,7 +1068,7 @@ Module ModuleFunctionLoan
                 mycmd.CommandText = "UPDATE tran SET posted='1' WHERE idproject=@idproject AND iddoc_type=@iddoc_type"
                 mycmd.Parameters.Clear()
                 mycmd.Parameters.AddWithValue("@idproject", ProjectID)
-                mycmd.Parameters.AddWithValue("@iddoc_type", fd_id)
+                mycmd.Parameters.AddWithValue("@iddoc_type", dmcm_id)
                 mycmd.ExecuteNonQuery()
 
                 MsgBox("All Loans and CV/DM/CM posted successfully.", MsgBoxStyle.Information, "Posting All Loans")
@@ -1337,8 +1333,7 @@ Module ModuleFunctionLoan
     ''' gives 1200, 250 gives 200, 350 gives 400. The result is a boxed Double.
     ''' </summary>
     Public Function NearestHundred(ByVal num As Long)
-        Dim temp As Object = (Math.Round(num / 100, 0)) * 100
-        Return temp
+        Return Math.Round(num / 100, 0) * 100
     End Function
 
     ''' <summary>
@@ -1366,8 +1361,7 @@ Module ModuleFunctionLoan
     ''' counts.
     ''' </summary>
     Public Function AgeInMonths(ByVal birthDate As Date, current_date As Date) As Long
-        Dim result As Long = DateDiff(DateInterval.Month, birthDate, current_date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-        Return result
+        Return DateDiff(DateInterval.Month, birthDate, current_date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
     End Function
 
     ''' <summary>
