@@ -19,8 +19,6 @@ Public Class DialogServerTimeCheck
         Dim pDS As New DataTable
 
         Try
-            Dim serverDate As String = ""
-
             pCmd.Connection = myConn
             pCmd.CommandText = "SELECT now() as serverdate"
             pCmd.ExecuteNonQuery()
@@ -32,8 +30,7 @@ Public Class DialogServerTimeCheck
                 If .Rows.Count > 0 Then
                     ' hh is a 12-hour clock, so tt adds the AM/PM marker that tells morning from
                     ' afternoon.
-                    serverDate = Format(.Rows(0).Item("serverdate"), "dddd, dd MMMM yyyy hh:mm tt")
-                    TextBoxServerDateTime.Text = serverDate
+                    TextBoxServerDateTime.Text = Format(.Rows(0).Item("serverdate"), "dddd, dd MMMM yyyy hh:mm tt")
                 End If
             End With
 

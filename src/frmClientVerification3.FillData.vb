@@ -1,11 +1,9 @@
-Imports Microsoft.Reporting.WinForms
-Imports System.Data.SqlClient
 
 Partial Public Class frmClientVerification3
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub BasicForm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmClientVerification3_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' This check ignores modifiers, so Ctrl+L also runs it. The Ctrl+L block below runs
         ' afterward and leaves focus on TextBoxLineNumber.
         If e.KeyCode = Keys.L Then
@@ -51,7 +49,7 @@ Partial Public Class frmClientVerification3
     End Sub
 
 
-    Private Sub frmClient_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmClientVerification3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         ' Right to add, looked up for this user under the verification screen's key.
@@ -78,7 +76,7 @@ Partial Public Class frmClientVerification3
         ButtonStatement2.Text = "Statement" & vbCrLf & "Period Range"
     End Sub
 
-    Private Sub BasicForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frmClientVerification3_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         Try
             Cursor = Cursors.WaitCursor
@@ -161,7 +159,7 @@ Partial Public Class frmClientVerification3
                 RefreshClient()
                 ' The cluster list is loaded from the group area already chosen, so it must come
                 ' after the bindings and RefreshClient have set that combo.
-                FillDataCluster(CStr(ComboBoxGroup_Area.SelectedValue))
+                FillDataCluster(ComboBoxGroup_Area.SelectedValue)
             End If
 
 
@@ -525,14 +523,13 @@ Partial Public Class frmClientVerification3
             If Client_ID = 0 Then Exit Sub
 
             Dim idloan As Integer
-            Dim addon, diminishing As Boolean
+            Dim diminishing As Boolean
             Dim gl As GL_INFO = Nothing
             'the interest, service
             Dim GLCode As String = ""
             Dim InterestCode As String = ""
             Dim ServiceCode As String = ""
             Dim FinesCode As String = ""
-            addon = False
             diminishing = False
 
 
@@ -648,14 +645,13 @@ Partial Public Class frmClientVerification3
             If Client_ID = 0 Then Exit Sub
 
             Dim idloan As Integer
-            Dim addon, diminishing As Boolean
+            Dim diminishing As Boolean
             Dim gl As GL_INFO = Nothing
             'the interest, service
             Dim GLCode As String = ""
             Dim InterestCode As String = ""
             Dim ServiceCode As String = ""
             Dim FinesCode As String = ""
-            addon = False
             diminishing = False
 
 

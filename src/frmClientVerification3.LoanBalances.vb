@@ -1,5 +1,4 @@
 Imports MySql.Data.MySqlClient
-Imports System.Data.SqlClient
 
 Partial Public Class frmClientVerification3
     Inherits System.Windows.Forms.Form
@@ -123,14 +122,14 @@ Partial Public Class frmClientVerification3
                     Dim idgl4_record As String = Nothing
 
                     Dim gl4_code As String = Nothing
-                    Dim idtrandet As String = Nothing
+                    Dim idtran As String = Nothing
                     Dim debitA As Double = 0
                     Dim creditA As Double = 0
 
                     If Not IsDBNull(myTableTrandet.Rows(i)("debit")) Or Not IsDBNull(myTableTrandet.Rows(i)("credit")) Then
                         debitA = myTableTrandet.Rows(i)("debit")
                         creditA = myTableTrandet.Rows(i)("credit")
-                        idtrandet = myTableTrandet.Rows(i)("idtran")
+                        idtran = myTableTrandet.Rows(i)("idtran")
                         idgl4_record = myTableTrandet.Rows(i)("idgl4")
                         gl4_code = myTableTrandet.Rows(i)("gl4_code")
                     End If
@@ -138,11 +137,11 @@ Partial Public Class frmClientVerification3
                     ' In VB, comparing a String to Nothing is also true for an empty string. So a
                     ' line with a blank idtran is skipped just like one whose fields were never
                     ' read.
-                    If idtrandet = Nothing Then Continue For
+                    If idtran = Nothing Then Continue For
                     ' BindingSource.Find returns the grid index of the first row whose idtran
                     ' matches, or -1 when no row matches. The row < 0 check below drops lines that
                     ' have no matching grid row.
-                    Dim row As Integer = myBindingSourceLoansDetails.Find("idtran", idtrandet)
+                    Dim row As Integer = myBindingSourceLoansDetails.Find("idtran", idtran)
                     If fl = False Then
                         ' For a non-FL loan, row 0 already holds the seeded loan amount,
                         ' amortization interest and service fee, so ledger lines that map to row 0
@@ -307,8 +306,7 @@ Partial Public Class frmClientVerification3
 
                     Dim idgl4_record As String = Nothing
 
-                    Dim gl4_code As String = Nothing
-                    Dim idtrandet As String = Nothing
+                    Dim idtran As String = Nothing
                     Dim debitA As Double = 0
                     Dim creditA As Double = 0
 
@@ -317,12 +315,12 @@ Partial Public Class frmClientVerification3
                     If Not IsDBNull(myTableTrandet.Rows(i)("debit")) Or Not IsDBNull(myTableTrandet.Rows(i)("credit")) Then
                         debitA = myTableTrandet.Rows(i)("debit")
                         creditA = myTableTrandet.Rows(i)("credit")
-                        idtrandet = myTableTrandet.Rows(i)("idtran")
+                        idtran = myTableTrandet.Rows(i)("idtran")
                         idgl4_record = myTableTrandet.Rows(i)("idgl4")
                     End If
 
-                    If idtrandet = Nothing Then Continue For
-                    Dim row As Integer = myBindingSourceLoanHistoryDetails.Find("idtran", idtrandet)
+                    If idtran = Nothing Then Continue For
+                    Dim row As Integer = myBindingSourceLoanHistoryDetails.Find("idtran", idtran)
                     If fl = False Then
                         ' Same rule as the current-loan view: row 0 holds seeded totals for a
                         ' non-FL loan.
@@ -402,7 +400,7 @@ Partial Public Class frmClientVerification3
 
     End Sub
 
-    Private Sub ButtonLedger_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPrintLedger.Click
+    Private Sub ButtonPrintLedger_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPrintLedger.Click
 
     End Sub
 

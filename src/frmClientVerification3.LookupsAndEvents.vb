@@ -6,14 +6,12 @@ Partial Public Class frmClientVerification3
 
 #Region "Fill Lookup Tables"
     Private Sub FillDataClient_Category()
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
         Try
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idclient_category, client_category FROM client_category"
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             ' The tables are cleared before Fill so that Tables(0) holds only this query's result.
             ' With no rows returned, the combo box binding is left as it was.
@@ -29,20 +27,17 @@ Partial Public Class frmClientVerification3
             ' held before.
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
     End Sub
     Private Sub FillDataClient_Client_Type()
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
         Try
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idclient_type, client_type FROM client_type"
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             myDataSetClient_Type.Tables.Clear()
             myAdapter.Fill(myDataSetClient_Type)
@@ -54,20 +49,17 @@ Partial Public Class frmClientVerification3
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
     End Sub
     Private Sub FillDataClient_Client_Branch()
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
         Try
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idclient_branch, client_branch FROM client_branch"
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             myDataSetClientBranch.Tables.Clear()
             myAdapter.Fill(myDataSetClientBranch)
@@ -79,20 +71,17 @@ Partial Public Class frmClientVerification3
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
     End Sub
     Private Sub FillDataGroup_Area()
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
         Try
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idgroup_area, group_area FROM group_area"
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             myDataSetGroup_Area.Tables.Clear()
             myAdapter.Fill(myDataSetGroup_Area, "group_area")
@@ -107,13 +96,11 @@ Partial Public Class frmClientVerification3
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
     End Sub
     Private Sub FillDataCluster(idgroup_area As String)
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
@@ -121,7 +108,6 @@ Partial Public Class frmClientVerification3
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idcluster, cluster FROM cluster WHERE idgroup_area=@idgroup_area"
             myCommand.Parameters.AddWithValue("@idgroup_area", idgroup_area)
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             myDataSetCluster.Tables.Clear()
             myAdapter.Fill(myDataSetCluster, "cluster")
@@ -133,20 +119,17 @@ Partial Public Class frmClientVerification3
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
     End Sub
     Private Sub FillDataRank()
-        Dim mytable As New DataTable
         Dim myAdapter As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
 
         Try
             myCommand.Connection = myConn
             myCommand.CommandText = "SELECT idrank, rank FROM rank"
-            mytable.Clear()
             myAdapter.SelectCommand = myCommand
             myDataSetRank.Tables.Clear()
             myAdapter.Fill(myDataSetRank, "rank")
@@ -158,7 +141,6 @@ Partial Public Class frmClientVerification3
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            mytable.Dispose()
             myAdapter.Dispose()
             myCommand.Dispose()
         End Try
@@ -350,11 +332,11 @@ Partial Public Class frmClientVerification3
             ' adapter Update, not kept as a pending change.
             If gbAdminStatus = False Then Exit Sub
 
-            If MsgBox("Do you want to DELETE this item?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, MsgBoxStyle), Text) = MsgBoxResult.Yes Then
+            If MsgBox("Do you want to DELETE this item?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, Text) = MsgBoxResult.Yes Then
                 myBindingSourceBeneficiary.RemoveCurrent()
                 myBindingSourceBeneficiary.EndEdit()
                 myAdapterBeneficiary.Update(myDataSetBeneficiary.Tables(0))
-                MsgBox("Delete successful.", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MsgBoxStyle), "Delete")
+                MsgBox("Delete successful.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Delete")
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -1,7 +1,5 @@
 Imports MySql.Data.MySqlClient
 Imports System
-Imports System.Data.SqlClient
-Imports System.Environment
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmClientVerification3
